@@ -1,7 +1,7 @@
 Module modDataInAndOut
     Dim msModuleName As String = "modDataInAndOut"
 
-    Private Function SqlText(ByVal sValue As String) As String
+    Public Function SqlText(ByVal sValue As String) As String
         If sValue Is Nothing Then
             Return ""
         End If

@@ -103,7 +103,7 @@ Module modPhone
                 Return True
             Else
                 'soft phone not running, start it
-                RunMyProccess(gsSoftPhonePath, "", True, False, "", False)
+                RunMyProcess(gsSoftPhonePath, "", False, "")
                 'wait to be done
                 If MsgBox("Wait for the SoftPhone to be loaded and ready, then press OK", vbOKCancel) = vbOK Then
                     If ActivateMyProcess(gsSoftPhoneProcessName) Then
@@ -192,6 +192,39 @@ Module modPhone
             frmDialer.Dispose()
         Catch ex As Exception
             Debug.Print(ex.Message)
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The dial-as number kept for sNumber in the DialAs.xml file, or "" when none is kept.
+    ''' </summary>
+    Public Function LookUpNumber(sNumber As String) As String
+        LookUpNumber = ""
+        Try
+            If System.IO.File.Exists(gsPhoneNumberDialAsFile) Then
+                For Each oNumber As XElement In XDocument.Load(gsPhoneNumberDialAsFile).Root.Elements("Number")
+                    If oNumber.@Name = sNumber Then Return oNumber.@DialAs
+                Next
+            End If
+        Catch ex As Exception
+            WriteToErrorLog(msModuleName, "LookUpNumber", ex.Message, Erl)
+        End Try
+    End Function
+
+    Public Function AddNumberToDialAsFile(sNumber As String, sDialAs As String) As Boolean
+        AddNumberToDialAsFile = False
+        Try
+            Dim oDoc As XDocument
+            If System.IO.File.Exists(gsPhoneNumberDialAsFile) Then
+                oDoc = XDocument.Load(gsPhoneNumberDialAsFile)
+            Else
+                oDoc = New XDocument(<DialAs/>)
+            End If
+            oDoc.Root.Add(<Number Name=<%= sNumber %> DialAs=<%= sDialAs %>/>)
+            oDoc.Save(gsPhoneNumberDialAsFile)
+            Return True
+        Catch ex As Exception
+            WriteToErrorLog(msModuleName, "AddNumberToDialAsFile", ex.Message, Erl)
         End Try
     End Function
 

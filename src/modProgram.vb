@@ -48,6 +48,8 @@ Module modProgram
 
     Public Sub LoadProgramSettings()
         Try
+            gsWebServicePath = ReadIni("Settings", "gsWebServicePath", gsWebServicePath)
+            gsSugarURL = ReadIni("Settings", "gsSugarURL", gsSugarURL)
             gbUseFortiNet = ReadIni("Settings", "gbUseFortiNet", True)
             gsSoftPhonePath = ReadIni("Settings", "gsSoftPhonePath", "")
             gsSoftPhoneProcessName = ReadIni("Settings", "gsSoftPhoneProcessName", "")
@@ -196,6 +198,22 @@ Module modProgram
             WriteToErrorLog(msModuleName, "RunMyProcess", ex.Message, Erl)
         Finally
             frmMain.Cursor = Cursors.Default
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Brings the window of the running process forward; True when the process runs.
+    ''' </summary>
+    Public Function ActivateMyProcess(sProcessName As String) As Boolean
+        ActivateMyProcess = False
+        Try
+            Dim oProcesses() As Process = Process.GetProcessesByName(sProcessName)
+            If oProcesses.Length > 0 Then
+                ActivateMyProcess = True
+                AppActivate(oProcesses(0).Id)
+            End If
+        Catch ex As Exception
+            WriteToErrorLog(msModuleName, "ActivateMyProcess", ex.Message, Erl)
         End Try
     End Function
 
