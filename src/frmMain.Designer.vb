@@ -59,6 +59,7 @@ Partial Class frmMain
         Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripSeparator()
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.RecordsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CasesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AddNewToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.EditSelectedToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.InsertionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -336,10 +337,15 @@ Partial Class frmMain
         '
         'RecordsToolStripMenuItem
         '
-        Me.RecordsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AddNewToolStripMenuItem, Me.EditSelectedToolStripMenuItem})
+        Me.RecordsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AddNewToolStripMenuItem, Me.EditSelectedToolStripMenuItem, Me.CasesToolStripMenuItem})
         Me.RecordsToolStripMenuItem.Name = "RecordsToolStripMenuItem"
         Me.RecordsToolStripMenuItem.Size = New System.Drawing.Size(61, 20)
         Me.RecordsToolStripMenuItem.Text = "&Records"
+        '
+        'CasesToolStripMenuItem
+        '
+        Me.CasesToolStripMenuItem.Name = "CasesToolStripMenuItem"
+        Me.CasesToolStripMenuItem.Text = "&Cases"
         '
         'AddNewToolStripMenuItem
         '
@@ -602,6 +608,7 @@ Partial Class frmMain
     Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RecordsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CasesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AddNewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents EditSelectedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents InsertionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

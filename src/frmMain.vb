@@ -608,6 +608,10 @@ Public Class frmMain
         cmdEdit_Click(Nothing, Nothing)
     End Sub
 
+    Private Sub CasesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CasesToolStripMenuItem.Click
+        frmCases.Show()
+    End Sub
+
     Private Sub ShowUserSelectorToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ShowUserSelectorToolStripMenuItem.Click
         If Me.cboEmployee.Visible = True Then
             Me.cboEmployee.SelectedIndex = -1
