@@ -1,0 +1,22 @@
+-- Schema of the stand-in `sugarcrm` database: only the tables and columns that MyTasks reads and
+-- writes, plus one Active user for a first start (user name demo, password demo).
+CREATE TABLE users (id CHAR(36) PRIMARY KEY, user_name VARCHAR(60), user_hash VARCHAR(255), first_name VARCHAR(30), last_name VARCHAR(30), status VARCHAR(100), deleted TINYINT DEFAULT 0);
+CREATE TABLE accounts (id CHAR(36) PRIMARY KEY, name VARCHAR(150), phone_office VARCHAR(100), deleted TINYINT DEFAULT 0);
+CREATE TABLE contacts (id CHAR(36) PRIMARY KEY, first_name VARCHAR(100), last_name VARCHAR(100), deleted TINYINT DEFAULT 0);
+CREATE TABLE tasks (id CHAR(36) PRIMARY KEY, name VARCHAR(50), date_entered DATETIME, date_modified DATETIME, modified_user_id CHAR(36), created_by CHAR(36), description TEXT, deleted TINYINT DEFAULT 0, assigned_user_id CHAR(36), status VARCHAR(100), date_due DATETIME, parent_type VARCHAR(255), parent_id CHAR(36), contact_id CHAR(36), priority VARCHAR(100));
+CREATE TABLE tasks_cstm (id_c CHAR(36) PRIMARY KEY, order_number_c VARCHAR(255));
+CREATE TABLE cases (id CHAR(36) PRIMARY KEY, name VARCHAR(255), case_number INT AUTO_INCREMENT UNIQUE, date_entered DATETIME, date_modified DATETIME, modified_user_id CHAR(36), created_by CHAR(36), deleted TINYINT DEFAULT 0, assigned_user_id CHAR(36), status VARCHAR(100), priority VARCHAR(100), account_id CHAR(36));
+CREATE TABLE cases_cstm (id_c CHAR(36) PRIMARY KEY, for_whom_c VARCHAR(255), open_case_c TINYINT, phone_number_c VARCHAR(100), who_called_c VARCHAR(255), gr_corporations_id_c CHAR(36), callteckid_c INT DEFAULT 0);
+CREATE TABLE accounts_cases (id CHAR(36) PRIMARY KEY, date_modified DATETIME, deleted TINYINT DEFAULT 0, case_id CHAR(36), account_id CHAR(36));
+CREATE TABLE gr_corporations_accounts_c (id CHAR(36) PRIMARY KEY, deleted TINYINT DEFAULT 0, gr_corporations_accountsgr_corporations_ida CHAR(36), gr_corporations_accountsaccounts_idb CHAR(36));
+CREATE TABLE gr_entries (id CHAR(36) PRIMARY KEY, name VARCHAR(255), date_entered DATETIME, date_modified DATETIME, modified_user_id CHAR(36), created_by CHAR(36), description TEXT, deleted TINYINT DEFAULT 0, assigned_user_id CHAR(36));
+CREATE TABLE gr_case_entries_cases_c (id CHAR(36) PRIMARY KEY, date_modified DATETIME, deleted TINYINT DEFAULT 0, gr_case_entries_casescases_ida CHAR(36), gr_case_entries_casesgr_entries_idb CHAR(36));
+CREATE TABLE gr_labour (id CHAR(36) PRIMARY KEY, date_entered DATETIME, date_modified DATETIME, modified_user_id CHAR(36), created_by CHAR(36), deleted TINYINT DEFAULT 0, assigned_user_id CHAR(36), datetime_start DATETIME, datetime_end DATETIME, no_charge TINYINT DEFAULT 0, reference VARCHAR(255));
+CREATE TABLE gr_labour_cases_c (id CHAR(36) PRIMARY KEY, date_modified DATETIME, deleted TINYINT DEFAULT 0, gr_labour_casescases_ida CHAR(36), gr_labour_casesgr_labour_idb CHAR(36));
+CREATE TABLE gr_dial_as (id CHAR(36) PRIMARY KEY, name VARCHAR(255), date_entered DATETIME, date_modified DATETIME, modified_user_id CHAR(36), created_by CHAR(36), description TEXT, deleted TINYINT DEFAULT 0, dial_as VARCHAR(100), account_id_c CHAR(36));
+CREATE TABLE calls (id CHAR(36) PRIMARY KEY, name VARCHAR(50), date_entered DATETIME, date_modified DATETIME, modified_user_id CHAR(36), created_by CHAR(36), description TEXT, deleted TINYINT DEFAULT 0, assigned_user_id CHAR(36), duration_hours INT, duration_minutes INT, date_start DATETIME, date_end DATETIME, parent_type VARCHAR(255), parent_id CHAR(36), status VARCHAR(100), direction VARCHAR(100), reminder_time INT, email_reminder_time INT, email_reminder_sent TINYINT, repeat_interval INT);
+CREATE TABLE calls_cstm (id_c CHAR(36) PRIMARY KEY, callteckid_c INT, dialas_c VARCHAR(100));
+CREATE TABLE calls_users (id CHAR(36) PRIMARY KEY, call_id CHAR(36), user_id CHAR(36), required VARCHAR(1), accept_status VARCHAR(25), date_modified DATETIME, deleted TINYINT DEFAULT 0);
+CREATE TABLE calls_contacts (id CHAR(36) PRIMARY KEY, call_id CHAR(36), contact_id CHAR(36), required VARCHAR(1), accept_status VARCHAR(25), date_modified DATETIME, deleted TINYINT DEFAULT 0);
+CREATE TABLE calls_favorites (id CHAR(36) PRIMARY KEY, subject VARCHAR(255), dialas VARCHAR(100), accountid CHAR(36), contactid CHAR(36), sortorder INT, createdby CHAR(36), datecreated DATETIME, modifiedby CHAR(36), datemodified DATETIME);
+INSERT INTO users (id, user_name, user_hash, first_name, last_name, status, deleted) VALUES ('1', 'demo', MD5('demo'), 'Demo', 'User', 'Active', 0);
