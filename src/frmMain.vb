@@ -79,7 +79,7 @@ Public Class frmMain
                     strSQL &= " AND  `tasks`.`assigned_user_id` = '" & EscapeSqlValue(Me.cboEmployee.Items.Item(Me.cboEmployee.SelectedIndex).value.ToString) & "' "
                 Else
                 End If
-            Else
+            ElseIf Me.mbShowMine Then
                 strSQL &= " AND  `tasks`.`assigned_user_id` = '" & EscapeSqlValue(gsUserID) & "' "
             End If
 
