@@ -14,7 +14,7 @@ Public Module Harness
     Public ReadOnly PhoneLog As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/phone/dials.log"))
 
     Private Function Open() As MySqlConnection
-        Dim cn As New MySqlConnection("Server=127.0.0.1;User ID=mytasks;Password=mytasks;Database=sugarcrm")
+        Dim cn As New MySqlConnection("Server=127.0.0.1;User ID=mytasks;Password=mytasks;Database=sugarcrm;GuidFormat=None")
         cn.Open()
         Return cn
     End Function
