@@ -120,6 +120,11 @@ Public Module Harness
         Return f
     End Function
 
+    ''' <summary>Runs a form's own private event handler, as the event it handles would.</summary>
+    Public Sub RaiseHandler(ByVal oForm As Form, ByVal sHandler As String, ByVal e As EventArgs)
+        oForm.GetType().GetMethod(sHandler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oForm, {oForm, e})
+    End Sub
+
     Public Function Column(ByVal oList As ListView, ByVal iColumn As Integer) As String()
         Return oList.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(iColumn).Text).ToArray()
     End Function
