@@ -135,6 +135,8 @@ Partial Public Class frmCase
             moSelectedEntryItem = Nothing
             lblEntryID.Text = "N/A"
             txtEntry.Text = ""
+            ' The entry list and the entry edit box share one place: the list shows first.
+            GroupBoxListEntries.BringToFront()
 
             Dim sSQL As String = ""
             sSQL &= " SELECT `cases`.*, `cases_cstm`.*, `accounts`.`name` AS `AccountName`, `users`.`user_name` AS `CreatedByName` "
@@ -244,15 +246,22 @@ Partial Public Class frmCase
         lblEntryID.Text = "N/A"
         txtEntry.Text = ""
         SelectItemInComboBoxByValue(cboEntryAssignedTo, gsUserID)
+        GroupBoxEditEntry.BringToFront()
         txtEntry.Focus()
     End Sub
 
-    Private Sub cmdEntriesEdit_Click(sender As Object, e As EventArgs) Handles cmdEntriesEdit.Click, lstEntries.DoubleClick, lstEntries.SelectedIndexChanged
+    Private Sub lstEntries_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstEntries.SelectedIndexChanged
         If lstEntries.SelectedItems.Count = 0 Then Exit Sub
         moSelectedEntryItem = lstEntries.SelectedItems(0)
         lblEntryID.Text = moSelectedEntryItem.SubItems(0).Text
         txtEntry.Text = moSelectedEntryItem.SubItems(4).Text
         SelectItemInComboBoxByValue(cboEntryAssignedTo, moSelectedEntryItem.SubItems(3).Text)
+    End Sub
+
+    Private Sub cmdEntriesEdit_Click(sender As Object, e As EventArgs) Handles cmdEntriesEdit.Click, lstEntries.DoubleClick
+        If lstEntries.SelectedItems.Count = 0 Then Exit Sub
+        lstEntries_SelectedIndexChanged(sender, e)
+        GroupBoxEditEntry.BringToFront()
     End Sub
 
     Private Sub cmdLabourNew_Click(sender As Object, e As EventArgs) Handles cmdLabourNew.Click

@@ -1,5 +1,5 @@
 -- Schema of the stand-in `sugarcrm` database: only the tables and columns that MyTasks reads and
--- writes, plus one Active user for a first start (user name demo, password demo).
+-- writes. stubs/start adds one Active user for a first start (user name demo, password demo).
 CREATE TABLE users (id CHAR(36) PRIMARY KEY, user_name VARCHAR(60), user_hash VARCHAR(255), first_name VARCHAR(30), last_name VARCHAR(30), status VARCHAR(100), deleted TINYINT DEFAULT 0);
 CREATE TABLE accounts (id CHAR(36) PRIMARY KEY, name VARCHAR(150), phone_office VARCHAR(100), deleted TINYINT DEFAULT 0);
 CREATE TABLE contacts (id CHAR(36) PRIMARY KEY, first_name VARCHAR(100), last_name VARCHAR(100), deleted TINYINT DEFAULT 0);
@@ -19,4 +19,3 @@ CREATE TABLE calls_cstm (id_c CHAR(36) PRIMARY KEY, callteckid_c INT, dialas_c V
 CREATE TABLE calls_users (id CHAR(36) PRIMARY KEY, call_id CHAR(36), user_id CHAR(36), required VARCHAR(1), accept_status VARCHAR(25), date_modified DATETIME, deleted TINYINT DEFAULT 0);
 CREATE TABLE calls_contacts (id CHAR(36) PRIMARY KEY, call_id CHAR(36), contact_id CHAR(36), required VARCHAR(1), accept_status VARCHAR(25), date_modified DATETIME, deleted TINYINT DEFAULT 0);
 CREATE TABLE calls_favorites (id CHAR(36) PRIMARY KEY, subject VARCHAR(255), dialas VARCHAR(100), accountid CHAR(36), contactid CHAR(36), sortorder INT, createdby CHAR(36), datecreated DATETIME, modifiedby CHAR(36), datemodified DATETIME);
-INSERT INTO users (id, user_name, user_hash, first_name, last_name, status, deleted) VALUES ('1', 'demo', MD5('demo'), 'Demo', 'User', 'Active', 0);

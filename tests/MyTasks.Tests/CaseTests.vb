@@ -74,12 +74,14 @@ Public Class CaseTests
         Assert.Equal("l1|alice|" & UserA & "|2026-03-04 09:00:00|2026-03-04 10:30:00|Ref7|True|False", String.Join("|", f.lstLabour.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text)))
         Assert.Equal({"1:30:00", "1", "", "0"}, {f.lblLabourTotalTime.Text, f.lblLabourListCount.Text, f.lblPrintedDate.Text, f.lstItemsUsed.Items.Count.ToString})
 
+        Dim InFront As Func(Of Control) = Function() f.GroupBoxCaseEntries.Controls.Cast(Of Control)().First(Function(c) c Is f.GroupBoxListEntries Or c Is f.GroupBoxEditEntry)
+        Assert.Same(f.GroupBoxListEntries, InFront())
         f.lstEntries.Items(1).Selected = True
         Assert.Equal({"e2", "Came back", "bob"}, {f.lblEntryID.Text, f.txtEntry.Text, f.cboEntryAssignedTo.Text})
+        f.cmdEntriesEdit.PerformClick()
+        Assert.Same(f.GroupBoxEditEntry, InFront())
         f.cmdEntriesNew.PerformClick()
         Assert.Equal({"N/A", "", "alice"}, {f.lblEntryID.Text, f.txtEntry.Text, f.cboEntryAssignedTo.Text})
-        f.cmdEntriesEdit.PerformClick()
-        Assert.Equal("e2", f.lblEntryID.Text)
     End Sub
 
     <Fact>
