@@ -47,6 +47,7 @@ Public Module Harness
         gsPhoneNumberDialAsFile = IO.Path.Combine(TestFolder, "DialAs.xml")
         IO.File.WriteAllText(modINI.gsIniFilePath, "[Settings]" & vbLf & "gsWebServicePath=http://127.0.0.1:8765/" & vbLf & "gsSugarURL=http://127.0.0.1:8765/soap.php" & vbLf & "gsPhoneIP=127.0.0.1:8766" & vbLf)
         LoadProgramSettings()
+        SaveSetting(MyTasks.My.MyProject.Application.Info.AssemblyName, "Settings", "giStartupView", StartupView_e.OnlyShowMyRecords)
         gsPhonePassword = "phone"
         gbOkToCloseApplication = False
         Using cn As MySqlConnection = Open(), rdr As MySqlDataReader = New MySqlCommand("SHOW TABLES", cn).ExecuteReader()
