@@ -1,0 +1,25 @@
+Public Class ServiceTests
+    Inherits FormTests
+
+    <Fact>
+    Public Sub TheSharedModulesReadAndWriteThroughTheMonitorService()
+        Assert.True(RESTCheck())
+        Exec("INSERT INTO accounts (id, name, phone_office, deleted) VALUES ('a1', 'O''Brien Ltd', '514-555-1000', 0)")
+        Assert.Equal("a1", GetSugarID("`sugarcrm`.`accounts`", "name", "O'Brien Ltd", "id"))
+        Assert.Equal("514-555-1000", GetAccountPhoneNumber("a1"))
+
+        Dim oList As New ListView
+        Dim oRow As ListViewItem = oList.Items.Add("")
+        oRow.SubItems.AddRange({"Call O'Brien", "5145551000", "", "", "", "", "", "a1", "c1"})
+        Assert.True(FavoritesToSugar(oList))
+        Dim sID As String = Exec("SELECT id FROM calls_favorites")
+        Assert.Equal("Call O'Brien|5145551000|a1|c1|1|" & UserA, Exec("SELECT CONCAT_WS('|', subject, dialas, accountid, contactid, sortorder, createdby) FROM calls_favorites"))
+        oRow.Text = sID
+        oRow.SubItems(1).Text = "Call back"
+        Assert.True(FavoritesToSugar(oList))
+        Assert.Equal("Call back", Exec("SELECT subject FROM calls_favorites WHERE id = @p0", sID))
+
+        Assert.True(DeleteMyRowInMySQL("calls_favorites", sID))
+        Assert.False(DeleteMyRowInMySQL("calls_favorites", sID))
+    End Sub
+End Class
