@@ -93,7 +93,7 @@ Public Class frmCases
             'First decide if we are selecting a sub account or all accounts in a corp.
             If Me.lblAccountName.Text <> "N/A" Then
                 If mbAllInCorp Then '  lblAccountID
-                    Dim ArrayListOfAccountsInCorp() As String
+                    Dim ArrayListOfAccountsInCorp() As String = {}
                     If GetListOfAccountsInCorp(Me.lblAccountID.Text, ArrayListOfAccountsInCorp) Then
                         ' If the corporation lookup fails or returns no accounts, no account
                         ' condition is added and cases from every account are listed.

@@ -51,6 +51,11 @@ Public Class CaseTests
         f.cmdSelectStatus.PerformClick()
         f.cmdStatusSave.PerformClick()
         Assert.Equal({"c1", "c2", "c4"}, Ids(f.ListView1))
+        ' An account of no corporation: no account condition, every account's cases.
+        f.txtAccount.Text = "other"
+        RaiseHandler(f, "txtAccount_KeyUp", New KeyEventArgs(Keys.R))
+        RaiseHandler(f, "txtAccount_KeyDown", New KeyEventArgs(Keys.Enter))
+        Assert.Equal({"c1", "c2", "c3", "c4"}, Ids(f.ListView1))
         f.ListView1.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "c2").Selected = True
         RaiseHandler(f, "ListView1_DoubleClick", EventArgs.Empty)
         Assert.Equal("c2", Application.OpenForms.OfType(Of frmCase)().Single().lblCaseID.Text)
