@@ -452,6 +452,7 @@ Partial Class frmCases
         '
         Me.txtAccount.Name = "txtAccount"
         Me.txtAccount.Size = New System.Drawing.Size(150, 25)
+        Me.txtAccount.TextBox.MinimumSize = Me.txtAccount.Size
         '
         'ToolStripSeparator2
         '

@@ -141,6 +141,7 @@ Partial Class frmMain
         Me.txtSearch.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.txtSearch.Name = "txtSearch"
         Me.txtSearch.Size = New System.Drawing.Size(100, 25)
+        Me.txtSearch.TextBox.MinimumSize = Me.txtSearch.Size
         '
         'ToolStripLabel1
         '

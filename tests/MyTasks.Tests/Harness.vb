@@ -11,7 +11,7 @@ Public Module Harness
     Public Const UserA As String = "a0000000-0000-0000-0000-000000000001"
     Public Const UserB As String = "b0000000-0000-0000-0000-000000000002"
     Public ReadOnly TestFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), "MyTasks.Tests")
-    Public ReadOnly PhoneLog As String = IO.Path.GetFullPath(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(FormTests).Assembly.Location), "../../../../../stubs/phone/dials.log"))
+    Public ReadOnly PhoneLog As String = IO.Path.Combine(IO.Path.GetTempPath(), "MyTasks.dials.log")
 
     Private Function Open() As MySqlConnection
         Dim cn As New MySqlConnection("Server=127.0.0.1;User ID=mytasks;Password=mytasks;Database=sugarcrm;GuidFormat=None")

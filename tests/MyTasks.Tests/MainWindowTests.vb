@@ -103,6 +103,16 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub TheToolbarTextBoxesAreAsWideAsTheDesignerSetsThem()
+        Dim f As frmMain = ShowMain()
+        f.CasesToolStripMenuItem.PerformClick()
+        Dim oCases As frmCases = Application.OpenForms.OfType(Of frmCases)().Single()
+        Pump(0.5)
+        Assert.Equal(100, f.txtSearch.TextBox.Width)
+        Assert.Equal(150, oCases.txtAccount.TextBox.Width)
+    End Sub
+
+    <Fact>
     Public Sub AClickedColumnSortsTheListAndASecondClickReversesIt()
         AddTask("t1", UserA, "Beta", "Not Started", "High")
         AddTask("t2", UserA, "Alpha", "Not Started", "Medium")
