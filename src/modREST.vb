@@ -170,8 +170,8 @@ Module modREST
                 For Each key In NamesAndValues.Keys
                     sField = key
 
-                    sCols = sCols & key & ", "
-                    sVals = sVals & "'" & MakeBlankIfNull(NamesAndValues.Item(key), "").ToString.Replace("'", "''") & "', "
+                    sCols = sCols & "`" & key.Replace("`", "``") & "`, "
+                    sVals = sVals & "'" & SqlText(MakeBlankIfNull(NamesAndValues.Item(key), "").ToString) & "', "
                 Next key
                 sCols = sCols.Substring(0, Len(sCols) - 2)
                 sVals = sVals.Substring(0, Len(sVals) - 2)
@@ -207,13 +207,13 @@ Module modREST
                 Dim bytes As Byte()
                 Dim sSet As String = ""
                 For Each key In NamesAndValues.Keys
-                    sSet = sSet & key & " = " & """" & MakeBlankIfNull(NamesAndValues.Item(key), "").ToString.Replace("""", """""") & """, "
+                    sSet = sSet & "`" & key.Replace("`", "``") & "` = '" & SqlText(MakeBlankIfNull(NamesAndValues.Item(key), "").ToString) & "', "
                 Next key
                 sSet = sSet.Substring(0, Len(sSet) - 2)
                 sSQL = ""
                 sSQL = sSQL & " UPDATE " & sTableName & " SET "
                 sSQL = sSQL & " " & sSet & " "
-                sSQL = sSQL & " WHERE " & IdFieldName & " = '" & Replace(ID, "'", "''") & "'"
+                sSQL = sSQL & " WHERE `" & IdFieldName.Replace("`", "``") & "` = '" & SqlText(ID) & "'"
                 data = New Specialized.NameValueCollection()
                 data.Add("sSelect", sSQL)
                 bytes = client.UploadValues(fullurl, "POST", data)

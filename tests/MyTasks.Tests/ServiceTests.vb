@@ -10,14 +10,14 @@ Public Class ServiceTests
 
         Dim oList As New ListView
         Dim oRow As ListViewItem = oList.Items.Add("")
-        oRow.SubItems.AddRange({"Call O'Brien", "5145551000", "", "", "", "", "", "a1", "c1"})
+        oRow.SubItems.AddRange({"Call O'Brien on \\pbx\new\", "5145551000", "", "", "", "", "", "a1", "c1"})
         Assert.True(FavoritesToSugar(oList))
         Dim sID As String = Exec("SELECT id FROM calls_favorites")
-        Assert.Equal("Call O'Brien|5145551000|a1|c1|1|" & UserA, Exec("SELECT CONCAT_WS('|', subject, dialas, accountid, contactid, sortorder, createdby) FROM calls_favorites"))
+        Assert.Equal("Call O'Brien on \\pbx\new\|5145551000|a1|c1|1|" & UserA, Exec("SELECT CONCAT_WS('|', subject, dialas, accountid, contactid, sortorder, createdby) FROM calls_favorites"))
         oRow.Text = sID
-        oRow.SubItems(1).Text = "Call back"
+        oRow.SubItems(1).Text = "Call back on \\pbx\new\"
         Assert.True(FavoritesToSugar(oList))
-        Assert.Equal("Call back", Exec("SELECT subject FROM calls_favorites WHERE id = @p0", sID))
+        Assert.Equal("Call back on \\pbx\new\", Exec("SELECT subject FROM calls_favorites WHERE id = @p0", sID))
 
         Assert.True(DeleteMyRowInMySQL("calls_favorites", sID))
         Assert.False(DeleteMyRowInMySQL("calls_favorites", sID))
