@@ -83,7 +83,7 @@ Module modREST
             Dim fullurl As String = gsWebServicePath & mSuffix
             Using client = New Net.WebClient()
                 Net.ServicePointManager.Expect100Continue = True
-                Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls
+                Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
                 Net.ServicePointManager.ServerCertificateValidationCallback = New Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate)
 
                 Dim data = New Specialized.NameValueCollection()
@@ -130,7 +130,7 @@ Module modREST
             Dim fullurl As String = gsWebServicePath & "check.php"
             Using client = New WebClient()
                 Net.ServicePointManager.Expect100Continue = True
-                Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls
+                Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
                 Net.ServicePointManager.ServerCertificateValidationCallback = New Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate)
                 Dim sReturn As String = client.DownloadString(fullurl)
                 If sReturn = "2" Then
@@ -159,7 +159,7 @@ Module modREST
             Dim fullurl As String = gsWebServicePath & mSuffix
             Using client = New Net.WebClient()
                 Net.ServicePointManager.Expect100Continue = True
-                Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls
+                Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
                 Net.ServicePointManager.ServerCertificateValidationCallback = New Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate)
 
                 Dim sSQL As String
@@ -199,7 +199,7 @@ Module modREST
             Dim fullurl As String = gsWebServicePath & mSuffix
             Using client = New Net.WebClient()
                 Net.ServicePointManager.Expect100Continue = True
-                Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls
+                Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
                 Net.ServicePointManager.ServerCertificateValidationCallback = New Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate)
 
                 Dim sSQL As String
@@ -232,7 +232,7 @@ Module modREST
             Dim fullurl As String = gsWebServicePath & mSuffix
             Using client = New Net.WebClient()
                 Net.ServicePointManager.Expect100Continue = True
-                Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls
+                Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
                 Net.ServicePointManager.ServerCertificateValidationCallback = New Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate)
 
                 Dim data = New Specialized.NameValueCollection()
@@ -252,7 +252,7 @@ Module modREST
             Dim fullurl As String = gsWebServicePath & mSuffix
             Using client = New Net.WebClient()
                 Net.ServicePointManager.Expect100Continue = True
-                Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls
+                Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
                 Net.ServicePointManager.ServerCertificateValidationCallback = New Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate)
 
                 Dim data = New Specialized.NameValueCollection()
@@ -320,7 +320,7 @@ Module modREST
 
             Dim contentType As String = "application/json"
             Net.ServicePointManager.Expect100Continue = True
-            Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls
+            Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
             Net.ServicePointManager.ServerCertificateValidationCallback = New Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate)
 
 
@@ -355,7 +355,7 @@ Module modREST
             Dim fullurl As String = sURL
             Using client = New Net.WebClient()
                 Net.ServicePointManager.Expect100Continue = True
-                Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls
+                Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
                 Net.ServicePointManager.ServerCertificateValidationCallback = New Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate)
 
                 Dim sReturnText As String = client.DownloadString(fullurl)
