@@ -36,8 +36,6 @@ Module modREST
 
 
 
-    Private BigGetSQL As String
-    Private BigGetDataTable As DataTable = New DataTable
 
     Public Function DataTableToText(ByRef dt As DataTable) As String
         DataTableToText = ""
@@ -63,20 +61,20 @@ Module modREST
     End Function
 
     Public Function RESTBigGet(ByVal sSQL As String) As DataTable
-        BigGetDataTable = New DataTable
+        ' This call's query and table, kept apart from a big get that a UI event starts during DoEvents.
+        Dim oBigGet() As Object = {sSQL, New DataTable}
         Try
-            BigGetSQL = sSQL
             Dim t As New Threading.Thread(AddressOf RESTBigGet_in)
-            t.Start()
+            t.Start(oBigGet)
             While t.IsAlive
                 My.Application.DoEvents()
             End While
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "RESTBigGet", ex.Message, Err.Erl)
         End Try
-        Return BigGetDataTable
+        Return oBigGet(1)
     End Function
-    Public Sub RESTBigGet_in()
+    Public Sub RESTBigGet_in(ByVal oBigGet As Object)
         Dim sResult As String = ""
         Try
             Dim mSuffix = "bigget.php"
@@ -87,10 +85,10 @@ Module modREST
                 Net.ServicePointManager.ServerCertificateValidationCallback = New Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate)
 
                 Dim data = New Specialized.NameValueCollection()
-                data.Add("sSelect", BigGetSQL)
+                data.Add("sSelect", oBigGet(0))
                 Dim bytes As Byte() = client.UploadValues(fullurl, "POST", data)
                 sResult = New Text.UTF8Encoding().GetString(bytes)
-                BigGetDataTable = TextToDataTable(sResult)
+                oBigGet(1) = TextToDataTable(sResult)
             End Using
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "RESTBigGet_in", ex.Message)
