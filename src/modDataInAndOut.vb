@@ -240,9 +240,10 @@ Module modDataInAndOut
 
             Dim ReturnValue2 As String
             ReturnValue2 = RESTInsert("`sugarcrm`.`cases`", nvcFields)
-            ' The cases insert counts as done when the answer is above 0. A non-numeric answer
-            ' makes CDbl throw, and the function then returns False.
-            If CDbl(ReturnValue2) > 0 Then
+            ' The cases insert counts as done when the answer is 0, as for every other insert, or
+            ' the new case number. A non-numeric answer makes CDbl throw, and the function then
+            ' returns False.
+            If CDbl(ReturnValue2) >= 0 Then
                 If CreateCaseCustom(MyStructure) Then
                     Dim sRelationCaseAccount As String
                     Dim bDoInsert As Boolean
@@ -412,7 +413,7 @@ dodoneGoToHere:
                 End If
             Catch ex As Exception
                 Debug.Print(ex.Message)
-                Return False
+                Return ""
             Finally
             End Try
         Finally
@@ -565,7 +566,7 @@ dodoneGoToHere:
 
             Else
                 bIsZeroCompare = False
-                If oValue = "0000-00-00" Or oValue = "0000-00-00 00:00:00" Then
+                If oValue.ToString = "0000-00-00" Or oValue.ToString = "0000-00-00 00:00:00" Then
                     bIsZeroCompare = True
                 Else
                     ' This is a late-bound conversion. A string that does not parse throws, and
@@ -618,6 +619,7 @@ dodoneGoToHere:
                 MyList.Items(0).Selected = True
             End If
             MyList.ResumeLayout()
+            ReturnValue = True
 
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "DataTableToSeachList", ex.Message, Erl)
@@ -892,7 +894,7 @@ dodoneGoToHere:
 
             Catch ex As Exception
                 Debug.Print(ex.Message)
-                Return False
+                Return ""
             Finally
             End Try
         Finally

@@ -45,7 +45,7 @@ Module modREST
                 Dim sRows As String = ""
                 For i = 0 To dt.Rows.Count - 1
                     sRows = sRows
-                    For ii = 1 To dt.Columns.Count - 1
+                    For ii = 0 To dt.Columns.Count - 1
                         sRows = sRows & dt.Rows(i)(ii).ToString & "^%^%"
                     Next
                     sRows = sRows.Substring(0, Len(sRows) - 4)
@@ -301,7 +301,7 @@ Module modREST
                 Case Method_enum.PUT_e : MethodName = "PUT"
                 Case Method_enum.DELETE_e : MethodName = "DELETE"
                 Case Method_enum.HEAD_e : MethodName = "HEAD"
-                Case Method_enum.OPTION_e : MethodName = "OPTION"
+                Case Method_enum.OPTION_e : MethodName = "OPTIONS"
                 Case Method_enum.PATCH_e : MethodName = "PATCH"
             End Select
         Catch ex As Exception
@@ -325,11 +325,14 @@ Module modREST
             Dim request As WebRequest = WebRequest.Create(uri)
             request.ContentType = contentType
             request.Method = MethodName(MyMethod)
-            request.ContentLength = jsonDataBytes.Length
+            ' GET and HEAD carry no body.
+            If MyMethod <> Method_enum.GET_en And MyMethod <> Method_enum.HEAD_e Then
+                request.ContentLength = jsonDataBytes.Length
 
-            Dim stream As Stream = request.GetRequestStream()
-            stream.Write(jsonDataBytes, 0, jsonDataBytes.Length)
-            stream.Close()
+                Dim stream As Stream = request.GetRequestStream()
+                stream.Write(jsonDataBytes, 0, jsonDataBytes.Length)
+                stream.Close()
+            End If
 
             Dim responseStream As Stream = request.GetResponse().GetResponseStream()
             Dim reader As StreamReader = New StreamReader(responseStream)
@@ -349,7 +352,7 @@ Module modREST
         RESTGetToDataTable = New DataTable
 
         Try
-            sURL = "http://crm.example/rest/info.php?uid=1"
+            If sURL = "" Then sURL = "http://crm.example/rest/info.php?uid=1"
             Dim fullurl As String = sURL
             Using client = New Net.WebClient()
                 Net.ServicePointManager.Expect100Continue = True
@@ -364,9 +367,19 @@ Module modREST
         End Try
 
     End Function
+    ' Hides the commas, braces and brackets inside the JSON strings from the splits below;
+    ' ShowInStrings gives them back.
+    Private Function HideInStrings(ByVal sJSON As String) As String
+        Return Text.RegularExpressions.Regex.Replace(sJSON, """(?:[^""\\]|\\.)*""", Function(m) m.Value.Replace(",", ChrW(1)).Replace("{", ChrW(2)).Replace("}", ChrW(3)).Replace("[", ChrW(4)).Replace("]", ChrW(5)))
+    End Function
+
+    Private Function ShowInStrings(ByVal sText As String) As String
+        Return sText.Replace(ChrW(1), ",").Replace(ChrW(2), "{").Replace(ChrW(3), "}").Replace(ChrW(4), "[").Replace(ChrW(5), "]")
+    End Function
+
     Private Function ConvertJSONToDataTable(ByVal jsonString As String) As DataTable
         Dim dt = New DataTable()
-        Dim strippedString = jsonString.Replace("[", "").Replace("]", "")
+        Dim strippedString = HideInStrings(jsonString).Replace("[", "").Replace("]", "")
 
         'Split to get single entries 
         Dim arrayString = strippedString.Split("}")
@@ -418,11 +431,12 @@ Module modREST
                 Try
                     Dim keyValueIndex As Integer = keyValue.IndexOf(":")
                     Dim key As String = keyValue.Substring(0, keyValueIndex - 1).Replace("\""", """").Replace("""", "")
-                    Dim value As String = keyValue.Substring(keyValueIndex + 1).Replace("\""", """").Replace("""", "").Replace("\/", "/")
+                    Dim value As String = ShowInStrings(keyValue.Substring(keyValueIndex + 1).Replace("\""", """").Replace("""", "").Replace("\/", "/"))
 
+                    If Not dt.Columns.Contains(key) Then dt.Columns.Add(key)
                     row(key) = value
                 Catch ex As Exception
-
+                    WriteToErrorLog(msModuleName, "ConvertJSONToDataTable", ex.Message & vbCrLf & "Field lost: " & keyValue)
                 End Try
             Next
 

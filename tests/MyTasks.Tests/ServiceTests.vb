@@ -22,4 +22,16 @@ Public Class ServiceTests
         Assert.True(DeleteMyRowInMySQL("calls_favorites", sID))
         Assert.False(DeleteMyRowInMySQL("calls_favorites", sID))
     End Sub
+
+    <Fact>
+    Public Sub TheRestHelpersKeepEveryColumnAndValue()
+        Assert.Equal("x^%^%y", DataTableToText(RESTBigGet("SELECT 'x' AS a, 'y' AS b")))
+        Assert.Equal("2", RESTRequest(New Uri(gsWebServicePath & "check.php"), {}, Method_enum.GET_en))
+        Dim sJSON As String = IO.Path.Combine(TestFolder, "rows.json")
+        IO.File.WriteAllText(sJSON, "[{""id"":""1"",""name"":""Smith, John {Jr}""},{""id"":""2"",""name"":""Ann""}]")
+        Dim dt As DataTable = RESTGetToDataTable(New Uri(sJSON).AbsoluteUri)
+        Assert.Equal({"1|Smith, John {Jr}", "2|Ann"}, dt.Rows.Cast(Of DataRow)().Select(Function(r) r("id") & "|" & r("name")).ToArray())
+        Assert.Equal("2026-03-04 08:00:00", DateTimeFromAnything(New Date(2026, 3, 4, 8, 0, 0), True, False))
+    End Sub
+
 End Class
