@@ -165,7 +165,7 @@ Module modProgram
                     RunMyProcess(oFI.FullName, "", False, "")
                 End If
             End If
-            Return True
+            Return oFI.Exists
         Catch ex As System.Exception
             WriteToErrorLog(msModuleName, "DownloadMyFile", ex.Message, Erl)
         Finally
@@ -181,6 +181,7 @@ Module modProgram
             Else
                 'error message
                 MsgBox(sProgramPath & " does not exist or is not accessible.")
+                Exit Function
             End If
 
             frmMain.Cursor = Cursors.WaitCursor

@@ -34,4 +34,8 @@ Public Class ServiceTests
         Assert.Equal("2026-03-04 08:00:00", DateTimeFromAnything(New Date(2026, 3, 4, 8, 0, 0), True, False))
     End Sub
 
+    <Fact>
+    Public Sub ADownloadThatFailsIsReportedAsFailed()
+        Assert.False(DownloadMyFile(gsWebServicePath & "no-such-installer.exe", IO.Path.Combine(TestFolder, "MyTasks_install.exe")))
+    End Sub
 End Class
