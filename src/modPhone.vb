@@ -132,6 +132,8 @@ Module modPhone
                 Case "514", "438"
                     sDialAsNumber = sNumber
                 Case Else
+                    ' The extension goes back on once, below.
+                    sNumber = sNumber.Substring(0, sNumber.Length - sOtherStuff.Length)
                     sDialAsNumber = GetDialAsNumber(sNumber)
                     If sDialAsNumber = "" Or AskAgain Then
                         If sTempNumber = "450" Or AskAgain Then

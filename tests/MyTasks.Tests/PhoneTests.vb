@@ -18,6 +18,9 @@ Public Class PhoneTests
         Assert.Equal("514-555-1000", Exec("SELECT dialas_c FROM calls_cstm WHERE id_c = @p0", sCall))
         Assert.Equal(UserA, Exec("SELECT user_id FROM calls_users WHERE call_id = @p0", sCall))
         Assert.Equal("c1", Exec("SELECT contact_id FROM calls_contacts WHERE call_id = @p0", sCall))
+        ' A long-distance number keeps its extension once.
+        Assert.True(DialMyNumberFromAnyWhere("Bea Jones", "613-555-3000,123", False, "a1"))
+        Assert.Equal({"95145551000", "916135553000,123"}, Dialled())
     End Sub
 
     <Fact>
