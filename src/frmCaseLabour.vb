@@ -41,6 +41,8 @@ Public Class frmCaseLabour
             If LoadTheRecord(MyItem) = True Then
                 Me.ShowDialog(CallingForm)
                 bReturn = mbOK
+                ' Only a saved dialog writes the row; Cancel leaves it as it was.
+                If bReturn = False Then Exit Try
                 ' The row layout is: 0 id, 1 employee text, 2 employee value, 3 start, 4 end, 5
                 ' reference, 6 no-charge as "True" or "False". Times are stored as local time.
                 If chkStartTime.Checked = True Then
@@ -58,8 +60,7 @@ Public Class frmCaseLabour
                 Else
                     MyItem.SubItems(6).Text = "False"
                 End If
-                ' This throws if no employee is selected. The catch logs it, and columns 1, 2, 5
-                ' and 7 keep their old text, but the result already holds mbOK.
+                ' ValidateControls saves only with an employee selected.
                 MyItem.SubItems(1).Text = cboEmployee.SelectedItem.Text
                 MyItem.SubItems(2).Text = cboEmployee.SelectedItem.Value
                 MyItem.SubItems(5).Text = txtReference.Text
@@ -101,6 +102,7 @@ Public Class frmCaseLabour
     Private Sub chkStartTime_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkStartTime.CheckedChanged
         'are we turning the start time on
         dpStartTime.Enabled = chkStartTime.Checked
+        Call AddUpDates()
     End Sub
 
     Private Sub chkEndTime_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkEndTime.CheckedChanged
@@ -111,6 +113,7 @@ Public Class frmCaseLabour
             ' time is moved later than the start.
             If chkStartTime.Checked Then dpEndTime.Value = dpStartTime.Value
         End If
+        Call AddUpDates()
     End Sub
     Private Sub SetDateToNow(ByRef MyDatePicker As DateTimePicker, MyDate As Date)
         If Format(Now(), "yyyy-MM-dd HH:mm:ss") = "0000-00-00 00:00:00 Then" Or Format(Now(), "yyyy-MM-dd HH:mm:ss") = "1970-01-01 00:00:00 Then" Then
@@ -140,6 +143,12 @@ Public Class frmCaseLabour
                 Else
                     chkEndTime.BackColor = SystemColors.Window
                 End If
+            End If
+            If cboEmployee.SelectedIndex < 0 Then
+                iErrs += 1
+                cboEmployee.BackColor = Color.LightPink
+            Else
+                cboEmployee.BackColor = SystemColors.Window
             End If
             ' With both times set, the end must be strictly after the start. With only one time
             ' set, no duration check is made.
@@ -229,8 +238,8 @@ Public Class frmCaseLabour
     End Sub
     Private Sub AddUpDates()
         If chkStartTime.Checked = True And chkEndTime.Checked = True Then
-            ' Seconds are recomputed only when both times are on. ValidateControls reads this
-            ' value, so it can be stale after a checkbox is turned off. Example: 09:00 to 10:30
+            ' Seconds are recomputed only when both times are on, and again when either is
+            ' turned back on, before ValidateControls reads them. Example: 09:00 to 10:30
             ' gives 5400 seconds.
             mlSeconds = DateDiff(DateInterval.Second, dpStartTime.Value, dpEndTime.Value)
             lblHoursWorked.Text = SecondsToTime(mlSeconds)

@@ -107,12 +107,19 @@ Public Class CaseTests
                                        oLabour.dpEndTime.Value = New Date(2026, 4, 1, 9, 0, 0)
                                        oLabour.cmdSave.PerformClick()
                                        refused.Add(oLabour.chkEndTime.BackColor.Name & " " & oLabour.Visible)
+                                       ' The same end before the start, reached with the start time off.
+                                       oLabour.dpEndTime.Value = New Date(2026, 4, 1, 11, 0, 0)
+                                       oLabour.chkStartTime.Checked = False
+                                       oLabour.dpEndTime.Value = New Date(2026, 4, 1, 9, 0, 0)
+                                       oLabour.chkStartTime.Checked = True
+                                       oLabour.cmdSave.PerformClick()
+                                       refused.Add(oLabour.chkEndTime.BackColor.Name & " " & oLabour.Visible)
                                        oLabour.dpEndTime.Value = New Date(2026, 4, 1, 12, 15, 0)
                                        oLabour.txtReference.Text = "On site"
                                        oLabour.cmdSave.PerformClick()
                                    End Sub)
         f.cmdLabourNew.PerformClick()
-        Assert.Equal({"LightPink True"}, refused)
+        Assert.Equal({"LightPink True", "LightPink True"}, refused)
         Assert.Equal("N/A|alice|" & UserA & "|2026-04-01 10:00:00|2026-04-01 12:15:00|On site|False|True", String.Join("|", f.lstLabour.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text)))
         Assert.Equal("2:15:00", f.lblLabourTotalTime.Text)
 
@@ -120,12 +127,17 @@ Public Class CaseTests
         WhenShown("frmCaseLabour", Sub(oForm)
                                        Dim oLabour As frmCaseLabour = oForm
                                        shown = Format(oLabour.dpStartTime.Value, "HH:mm") & " " & Format(oLabour.dpEndTime.Value, "HH:mm") & " " & oLabour.txtReference.Text & " " & oLabour.cboEmployee.Text
+                                       oLabour.cboEmployee.SelectedIndex = -1
+                                       oLabour.cmdSave.PerformClick()
+                                       shown &= " " & oLabour.cboEmployee.BackColor.Name & " " & oLabour.Visible
+                                       oLabour.cboEmployee.SelectedIndex = 1
+                                       oLabour.txtReference.Text = "Discarded"
                                        oLabour.cmdCancel.PerformClick()
                                    End Sub)
         f.lstLabour.Items(0).Selected = True
         f.cmdLabourOpen.PerformClick()
-        Assert.Equal("10:00 12:15 On site alice", shown)
-        Assert.Equal(1, f.lstLabour.Items.Count)
+        Assert.Equal("10:00 12:15 On site alice LightPink True", shown)
+        Assert.Equal("N/A|alice|" & UserA & "|2026-04-01 10:00:00|2026-04-01 12:15:00|On site|False|True", String.Join("|", f.lstLabour.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem)().Select(Function(s) s.Text)))
     End Sub
 
     <Fact>
