@@ -10,9 +10,10 @@ Public Class frmCases
         'Fill the Employee Combo Box
         cboEmployee_DropDown(Nothing, Nothing)
 
-        'Set the Start Date to the year before and End Date to today.
+        'Set the Start Date to the year before and End Date to the end of today, so that the
+        'reload every minute lists the cases created while the form is open.
         dpFrom.Value = DateAdd(DateInterval.Day, -365, Now)
-        dpTo.Value = Now
+        dpTo.Value = Today.AddDays(1).AddSeconds(-1)
 
         'default to show the current Users Cases.
         cboEmployee.Text = gsUserName
@@ -124,13 +125,16 @@ Public Class frmCases
             sSQL &= " AND (`cases`.`date_entered` >= '" & Format(dpFrom.Value, "yyyy-MM-dd HH:mm:ss") & "' AND `cases`.`date_entered` <= '" & Format(dpTo.Value, "yyyy-MM-dd HH:mm:ss") & "'  ) "
 
             ' "_ALL_" is the last item added on each drop-down. Any other choice filters by the
-            ' selected item's value, not by the displayed text.
+            ' selected item's value, or by the displayed user name when no item is selected (the
+            ' drop-down closed without a pick, or a name typed in).
             If cboEmployee.Text = "_ALL_" Then
+            ElseIf cboEmployee.SelectedItem Is Nothing Then
+                sSQL &= "     AND (`users`.`user_name` = '" & SqlText(cboEmployee.Text) & "' )"
             Else
                 sSQL &= "     AND (`cases`.`assigned_user_id` = '" & SqlText(cboEmployee.SelectedItem.value.ToString) & "' )"
             End If
 
-            ' At least one status must be checked, or this group ends up as an empty "AND ( )".
+            ' With no status checked, the group matches no case.
             Dim iCount As Integer = 0
             sSQL &= "     AND ( "
             For Each oItem As System.Windows.Forms.ListViewItem In Me.lstStatus.Items
@@ -143,6 +147,7 @@ Public Class frmCases
                     iCount += 1
                 End If
             Next
+            If iCount = 0 Then sSQL &= " 1 = 0 "
             sSQL &= "   )  "
 
             sSQL &= " ORDER BY `DateCreated` ASC, `Account` ASC; "
@@ -182,7 +187,7 @@ Public Class frmCases
             REM_oRemember = Nothing
 
         Catch ex As Exception
-
+            WriteToErrorLog(msModuleName, "LoadTheList", ex.Message, Erl)
         Finally
             oDataTable.Dispose()
             oDataTable = Nothing

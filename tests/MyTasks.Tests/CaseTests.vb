@@ -30,6 +30,13 @@ Public Class CaseTests
         ShowMain().CasesToolStripMenuItem.PerformClick()
         Dim f As frmCases = Application.OpenForms.OfType(Of frmCases)().Single()
         Assert.Equal({"c1"}, Ids(f.ListView1))
+        ' A case created after the form opened shows at the next reload, also after the employee
+        ' drop-down is opened and closed without a pick.
+        AddCase("c5", "a1", UserA, "Assigned", Now.AddSeconds(2))
+        RaiseHandler(f, "cboEmployee_DropDown", EventArgs.Empty)
+        RaiseHandler(f, "cboEmployee_DropDownClosed", EventArgs.Empty)
+        Assert.Equal({"c1", "c5"}, Ids(f.ListView1))
+        Exec("DELETE FROM cases WHERE id = 'c5'")
         f.cboEmployee.Text = "_ALL_"
         f.cmdSelectStatus.PerformClick()
         f.cmdStatusSave.PerformClick()
