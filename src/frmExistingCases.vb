@@ -15,7 +15,7 @@ Public Class frmExistingCases
         Try
             ' Reset first so closing the dialog with the title-bar X counts as Cancel.
             mbOK = False
-            LoadTheList(ID)
+            If LoadTheList(ID) = False Then Exit Function
             If ListView1.Items.Count = 0 Then
                 LoadTheForm = True
             Else

@@ -131,6 +131,8 @@ Module modSugar
             msID = goCW.doLogin(gsSugarUserName, gsSugarPassword, "6.5", "SugarCRM")
             bResult = True
         Catch ex As Exception
+            ' Not logged on: the wrapper's answer for a login endpoint it cannot reach.
+            msID = "05"
             WriteToErrorLog(msModuleName, "AAAAAAAAAAA", ex.Message, Erl())
         End Try
 
