@@ -180,7 +180,7 @@ Module modDataInAndOut
 
 
             Catch ex As Exception
-                WriteToErrorLog(msModuleName, "GetAccountPhoneNumber", ex.Message, Erl)
+                WriteToErrorLog(msModuleName, "GetSomething", ex.Message, Erl)
             End Try
         Finally
             dt.Dispose()
@@ -265,7 +265,7 @@ Module modDataInAndOut
             End If
 
         Catch ex As Exception
-            WriteToErrorLog(msModuleName, "SaveTheForm", ex.Message, Erl)
+            WriteToErrorLog(msModuleName, "CreateCase", ex.Message, Erl)
         End Try
         Return ReturnValue
     End Function
@@ -298,7 +298,7 @@ Module modDataInAndOut
                 ReturnValue = False
             End If
         Catch ex As Exception
-            WriteToErrorLog(msModuleName, "SaveTheForm", ex.Message, Erl)
+            WriteToErrorLog(msModuleName, "CreateCaseCustom", ex.Message, Erl)
         End Try
         Return ReturnValue
     End Function
@@ -339,7 +339,7 @@ Module modDataInAndOut
                 ReturnValue = False
             End If
         Catch ex As Exception
-            WriteToErrorLog(msModuleName, "SaveTheForm", ex.Message, Erl)
+            WriteToErrorLog(msModuleName, "CreateCaseEntry", ex.Message, Erl)
         End Try
         Return ReturnValue
     End Function
@@ -530,7 +530,7 @@ dodoneGoToHere:
 
 
             Catch ex As Exception
-                WriteToErrorLog(msModuleName, "ListOfAccountIDInCorp", ex.Message, Erl)
+                WriteToErrorLog(msModuleName, "GetListOfAccountsInCorp", ex.Message, Erl)
             End Try
         Finally
             dt.Dispose()

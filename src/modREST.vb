@@ -29,7 +29,7 @@ Module modREST
             End Select
 
         Catch ex As Exception
-            WriteToErrorLog(msModuleName, "SqlStatementForMyModule", ex.Message)
+            WriteToErrorLog(msModuleName, "ModuleFileName", ex.Message)
         End Try
 
     End Function
@@ -239,7 +239,7 @@ Module modREST
                 RESTUpdateFromStatement = New Text.UTF8Encoding().GetString(bytes)
             End Using
         Catch ex As Exception
-            WriteToErrorLog("modREST", "RESTPost", ex.Message)
+            WriteToErrorLog(msModuleName, "RESTUpdateFromStatement", ex.Message)
         End Try
     End Function
 
@@ -343,7 +343,7 @@ Module modREST
             RESTRequest = data
 
         Catch ex As Exception
-            WriteToErrorLog(msModuleName, "SendRequest", ex.Message)
+            WriteToErrorLog(msModuleName, "RESTRequest", ex.Message)
         End Try
 
     End Function

@@ -117,7 +117,7 @@ Module modSugar
             iResult = goCW.setURL(gsSugarURL)
             bResult = True
         Catch ex As Exception
-            WriteToErrorLog(msModuleName, "AAAAAAAAAAA", ex.Message, Erl())
+            WriteToErrorLog(msModuleName, "TryToConnectToSugarCRM", ex.Message, Erl())
         End Try
 
         Return bResult
@@ -133,7 +133,7 @@ Module modSugar
         Catch ex As Exception
             ' Not logged on: the wrapper's answer for a login endpoint it cannot reach.
             msID = "05"
-            WriteToErrorLog(msModuleName, "AAAAAAAAAAA", ex.Message, Erl())
+            WriteToErrorLog(msModuleName, "TryToLoginSugarCRM", ex.Message, Erl())
         End Try
 
         Return bResult
