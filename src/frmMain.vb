@@ -158,27 +158,27 @@ Public Class frmMain
     Private Sub ColorMyList()
         Try
             For Each lvi As ListViewItem In Me.ListView1.Items
-                If lvi.SubItems.Item(7).Text <> "" Then
-                    If IsDate(lvi.SubItems.Item(7).Text) Then
-                        Dim dDateCell As Date = lvi.SubItems.Item(7).Text
+                If lvi.SubItems.Item(MailListCol_e.Due_Date).Text <> "" Then
+                    If IsDate(lvi.SubItems.Item(MailListCol_e.Due_Date).Text) Then
+                        Dim dDateCell As Date = lvi.SubItems.Item(MailListCol_e.Due_Date).Text
                         If dDateCell < Now Then
-                            lvi.SubItems.Item(7).BackColor = Color.LightPink
+                            lvi.SubItems.Item(MailListCol_e.Due_Date).BackColor = Color.LightPink
                         Else
-                            lvi.SubItems.Item(7).BackColor = SystemColors.Window
+                            lvi.SubItems.Item(MailListCol_e.Due_Date).BackColor = SystemColors.Window
                         End If
                     Else
-                        lvi.SubItems.Item(7).BackColor = SystemColors.Window
+                        lvi.SubItems.Item(MailListCol_e.Due_Date).BackColor = SystemColors.Window
                     End If
                 Else
-                    lvi.SubItems.Item(7).BackColor = SystemColors.Window
+                    lvi.SubItems.Item(MailListCol_e.Due_Date).BackColor = SystemColors.Window
                 End If
 
-                If lvi.SubItems.Item(2).Text = "High" Then
-                    lvi.SubItems.Item(2).BackColor = Color.LightPink
-                ElseIf lvi.SubItems.Item(2).Text = "Medium" Then
-                    lvi.SubItems.Item(2).BackColor = Color.Yellow
-                ElseIf lvi.SubItems.Item(2).Text = "Low" Then
-                    lvi.SubItems.Item(2).BackColor = Color.LightGreen
+                If lvi.SubItems.Item(MailListCol_e.Priority).Text = "High" Then
+                    lvi.SubItems.Item(MailListCol_e.Priority).BackColor = Color.LightPink
+                ElseIf lvi.SubItems.Item(MailListCol_e.Priority).Text = "Medium" Then
+                    lvi.SubItems.Item(MailListCol_e.Priority).BackColor = Color.Yellow
+                ElseIf lvi.SubItems.Item(MailListCol_e.Priority).Text = "Low" Then
+                    lvi.SubItems.Item(MailListCol_e.Priority).BackColor = Color.LightGreen
                 End If
             Next
         Catch ex As Exception
@@ -261,13 +261,13 @@ Public Class frmMain
     End Sub
     Private Sub LoadTheListMyWay()
         Select Case giStartupView
-            Case 0
+            Case StartupView_e.OnlyShowMyRecords
                 Me.OnlyShowMyRecordsToolStripMenuItem_Click(Nothing, Nothing)
-            Case 2
+            Case StartupView_e.ShowAllExcludeClosed
                 ShowAllNoneClosedToolStripMenuItem_Click(Nothing, Nothing)
-            Case 3
+            Case StartupView_e.ShowAllIncludeClosed
                 ShowAllIncludingClosedToolStripMenuItem_Click(Nothing, Nothing)
-            Case 1
+            Case StartupView_e.ShowMineIncludingClosed
                 ShowMineIncludingClosedToolStripMenuItem_Click(Nothing, Nothing)
             Case Else
         End Select
@@ -401,7 +401,7 @@ Public Class frmMain
         mbShowClosed = False
         mbShowMine = False
         Me.cboEmployee.SelectedIndex = -1
-        Me.ListView1.Columns.Item(8).Width = 70
+        Me.ListView1.Columns.Item(MailListCol_e.User).Width = 70
         SetStatus("Showing All Users")
         Me.LoadTheList()
     End Sub
@@ -410,7 +410,7 @@ Public Class frmMain
         mbShowMine = True
         mbShowClosed = True
         Me.cboEmployee.Text = gsUserName
-        Me.ListView1.Columns.Item(8).Width = 0
+        Me.ListView1.Columns.Item(MailListCol_e.User).Width = 0
         SetStatus("Showing My Tasks")
         Me.LoadTheList()
     End Sub
@@ -419,7 +419,7 @@ Public Class frmMain
         mbShowClosed = True
         mbShowMine = False
         Me.cboEmployee.SelectedIndex = -1
-        Me.ListView1.Columns.Item(8).Width = 70
+        Me.ListView1.Columns.Item(MailListCol_e.User).Width = 70
         SetStatus("Showing All Users")
         Me.LoadTheList()
     End Sub
@@ -595,7 +595,7 @@ Public Class frmMain
         mbShowMine = True
         mbShowClosed = False
         Me.cboEmployee.Text = gsUserName
-        Me.ListView1.Columns.Item(8).Width = 0
+        Me.ListView1.Columns.Item(MailListCol_e.User).Width = 0
         SetStatus("Showing My Tasks")
         Me.LoadTheList()
     End Sub
