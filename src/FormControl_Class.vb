@@ -90,16 +90,16 @@ Public Class FormControl_class
             If strObjectType = "System.Windows.Forms.ListView" Then ObjectToHoldAsOriginal = New ListView
             If strObjectType = "System.Windows.Forms.Label" Then ObjectToHoldAsOriginal = New Label
 
-            ObjectToHoldAsOriginal.Name = CType(ObjectToCopy, Object).Name
-            ObjectToHoldAsOriginal.Text = CType(ObjectToCopy, Object).Text
-            ObjectToHoldAsOriginal.Tag = CType(ObjectToCopy, Object).Tag
-            ObjectToHoldAsOriginal.BackColor = CType(ObjectToCopy, Object).BackColor
-            ObjectToHoldAsOriginal.ForeColor = CType(ObjectToCopy, Object).ForeColor
+            ObjectToHoldAsOriginal.Name = ObjectToCopy.Name
+            ObjectToHoldAsOriginal.Text = ObjectToCopy.Text
+            ObjectToHoldAsOriginal.Tag = ObjectToCopy.Tag
+            ObjectToHoldAsOriginal.BackColor = ObjectToCopy.BackColor
+            ObjectToHoldAsOriginal.ForeColor = ObjectToCopy.ForeColor
 
             If strObjectType = "System.Windows.Forms.ComboBox" Then
-                ObjectToHoldAsOriginal.DropDownStyle = CType(ObjectToCopy, Object).DropDownStyle
+                ObjectToHoldAsOriginal.DropDownStyle = ObjectToCopy.DropDownStyle
                 ObjectToHoldAsOriginal.Items.Clear()
-                For Each item In CType(ObjectToCopy, Object).Items
+                For Each item In ObjectToCopy.Items
                     ObjectToHoldAsOriginal.Items.Add(item)
                 Next
             End If

@@ -129,7 +129,7 @@ Public Class frmCaseLabour
             If chkStartTime.Checked Then
                 ' Years before 2000 are rejected, which catches the 1970 placeholder that
                 ' ClearControls leaves in an unchanged picker.
-                If CDate(dpStartTime.Value).Year < 2000 Then
+                If dpStartTime.Value.Year < 2000 Then
                     iErrs += 1
                     chkStartTime.BackColor = Color.LightPink
                 Else
@@ -137,7 +137,7 @@ Public Class frmCaseLabour
                 End If
             End If
             If chkEndTime.Checked Then
-                If CDate(dpEndTime.Value).Year < 2000 Then
+                If dpEndTime.Value.Year < 2000 Then
                     iErrs += 1
                     chkEndTime.BackColor = Color.LightPink
                 Else

@@ -246,10 +246,10 @@ Public Class frmMain
             LoadFormPosition(Me)
             LoadListviewLayout(Me.ListView1)
 
-            giSecondsToRefreshList = CType(ReadIni("Settings", "giSecondsToRefreshList", CStr(60)), Integer)
+            giSecondsToRefreshList = CType(ReadIni("Settings", "giSecondsToRefreshList", "60"), Integer)
             miSecondsToRefresh = giSecondsToRefreshList
 
-            giStartupView = CType(GetSetting(My.Application.Info.AssemblyName, "Settings", "giStartupView", CStr(0)), Integer)
+            giStartupView = CType(GetSetting(My.Application.Info.AssemblyName, "Settings", "giStartupView", "0"), Integer)
 
             LoadTheListMyWay()
         Catch ex As Exception

@@ -47,7 +47,7 @@ Module modPhone
         Try
             Dim sTheDialNumber As String = ""
 
-            Dim sTempNumber As String = sNumberWithDashes.ToString.Replace("-", "")
+            Dim sTempNumber As String = sNumberWithDashes.Replace("-", "")
             Dim sAreaCode As String = sTempNumber.Substring(0, 3)
             Select Case sAreaCode
                 Case "514", "438"

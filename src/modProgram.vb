@@ -38,7 +38,7 @@ Module modProgram
         Try
             Dim sRet As String = ""
             sRet = sPath.ToString.Replace("""", "")
-            If sRet.ToString.Contains(" ") Then sRet = """" & sRet & """"
+            If sRet.Contains(" ") Then sRet = """" & sRet & """"
             Return sRet
         Catch ex As Exception
             Debug.Print(ex.Message)
@@ -75,7 +75,7 @@ Module modProgram
         Try
             If sPathOdEXE = "ExtractFromRunningEXE" Then sPathOdEXE = My.Application.Info.DirectoryPath & "\" & My.Application.Info.AssemblyName & ".exe"
             If sFolderToSaveShortCutIn = "Desktop" Then sFolderToSaveShortCutIn = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
-            If sNameOfShortCut = "ExtractFromAssemblyName" Then sNameOfShortCut = My.Application.Info.AssemblyName.ToString
+            If sNameOfShortCut = "ExtractFromAssemblyName" Then sNameOfShortCut = My.Application.Info.AssemblyName
             If sDescription = "ExtractFromAssemblyName" Then sDescription = sNameOfShortCut
 
             Dim vbsCode As String = ""

@@ -169,7 +169,7 @@ Module modREST
                     sField = key
 
                     sCols = sCols & "`" & key.Replace("`", "``") & "`, "
-                    sVals = sVals & "'" & SqlText(MakeBlankIfNull(NamesAndValues.Item(key), "").ToString) & "', "
+                    sVals = sVals & "'" & SqlText(MakeBlankIfNull(NamesAndValues.Item(key), "")) & "', "
                 Next key
                 sCols = sCols.Substring(0, Len(sCols) - 2)
                 sVals = sVals.Substring(0, Len(sVals) - 2)
@@ -205,7 +205,7 @@ Module modREST
                 Dim bytes As Byte()
                 Dim sSet As String = ""
                 For Each key In NamesAndValues.Keys
-                    sSet = sSet & "`" & key.Replace("`", "``") & "` = '" & SqlText(MakeBlankIfNull(NamesAndValues.Item(key), "").ToString) & "', "
+                    sSet = sSet & "`" & key.Replace("`", "``") & "` = '" & SqlText(MakeBlankIfNull(NamesAndValues.Item(key), "")) & "', "
                 Next key
                 sSet = sSet.Substring(0, Len(sSet) - 2)
                 sSQL = ""
