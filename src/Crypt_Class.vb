@@ -23,9 +23,7 @@ Public Class Crypt_class
         encStream.FlushFinalBlock()
 
         ' Convert the encrypted stream to an array of bytes.
-        Dim encrypteddata As String = Convert.ToBase64String(ms.ToArray())
-
-        Return encrypteddata
+        Return Convert.ToBase64String(ms.ToArray())
 
     End Function
 

@@ -74,7 +74,6 @@ Public Class frmCaseLabour
     Public Function LoadTheRecord(ByRef MyItem As ListViewItem) As Boolean
         LoadTheRecord = False
         ' Default to No Data Loaded.
-        Dim dt As New DataTable
         Try
 
 
@@ -91,9 +90,6 @@ Public Class frmCaseLabour
             LoadTheRecord = True
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "LoadTheRecord", ex.Message, Erl)
-        Finally
-            dt.Dispose()
-            dt = Nothing
         End Try
 
 

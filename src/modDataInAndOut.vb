@@ -238,12 +238,10 @@ Module modDataInAndOut
             nvcFields.Add("account_id", MyStructure.account_id)
 
 
-            Dim ReturnValue2 As String
-            ReturnValue2 = RESTInsert("`sugarcrm`.`cases`", nvcFields)
             ' The cases insert counts as done when the answer is 0, as for every other insert, or
             ' the new case number. A non-numeric answer makes CDbl throw, and the function then
             ' returns False.
-            If CDbl(ReturnValue2) >= 0 Then
+            If CDbl(RESTInsert("`sugarcrm`.`cases`", nvcFields)) >= 0 Then
                 If CreateCaseCustom(MyStructure) Then
                     Dim sRelationCaseAccount As String
                     Dim bDoInsert As Boolean
@@ -290,9 +288,7 @@ Module modDataInAndOut
             Dim sGR_CorpId As String = GetSomething(sSelect, "gr_corporations_accountsgr_corporations_ida")
             nvcFields.Add("gr_corporations_id_c", sGR_CorpId)
 
-            Dim ReturnValue2 As String
-            ReturnValue2 = RESTInsert("`sugarcrm`.`cases_cstm`", nvcFields)
-            If CDbl(ReturnValue2) = 0 Then
+            If CDbl(RESTInsert("`sugarcrm`.`cases_cstm`", nvcFields)) = 0 Then
                 ReturnValue = True
             Else
                 ReturnValue = False
@@ -318,9 +314,7 @@ Module modDataInAndOut
             nvcFields.Add("description", MyStructure.TextEntry)
             nvcFields.Add("deleted", 0)
             nvcFields.Add("assigned_user_id", gsUserID)
-            Dim ReturnValue2 As String
-            ReturnValue2 = RESTInsert("`sugarcrm`.`gr_entries`", nvcFields)
-            If CDbl(ReturnValue2) = 0 Then
+            If CDbl(RESTInsert("`sugarcrm`.`gr_entries`", nvcFields)) = 0 Then
 
                 Dim sRelationEntryCase As String
                 ' This id is replaced. With bDoInsert True, the relation function generates its
@@ -369,9 +363,7 @@ Module modDataInAndOut
             nvcFields.Add(NameOfIDField, ValueOfID)
             nvcFields.Add(NameOfRelatingIDField, ValueOfRelatingID)
             If bDoInsert Then
-                Dim ReturnValue2 As String
-                ReturnValue2 = RESTInsert(RelationTableName, nvcFields)
-                If CDbl(ReturnValue2) = 0 Then
+                If CDbl(RESTInsert(RelationTableName, nvcFields)) = 0 Then
                     ReturnIDOfRelation = sSugarID
                     ReturnValue = True
                 Else
@@ -713,11 +705,9 @@ dodoneGoToHere:
             nvcFields.Add("reminder_time", -1)
             nvcFields.Add("repeat_interval", 1)
             nvcFields.Add("status", "Planned")
-            Dim ReturnValue2 As String
-            ReturnValue2 = RESTInsert("calls", nvcFields)
             ' The calls insert counts as done only when RESTInsert answers 0. A non-numeric answer
             ' makes CDbl throw, which ends as False.
-            ReturnValue = (CDbl(ReturnValue2) = 0)
+            ReturnValue = (CDbl(RESTInsert("calls", nvcFields)) = 0)
 
             If ReturnValue Then
                 If PhoneCallCstmToSugar(MyModule) Then
@@ -755,9 +745,7 @@ dodoneGoToHere:
             nvcFields.Add("dialas_c", MyModule.DialAs)
             nvcFields.Add("id_c", MyModule.SugarID)
 
-            Dim ReturnValue2 As String
-            ReturnValue2 = RESTInsert("calls_cstm", nvcFields)
-            ReturnValue = (CDbl(ReturnValue2) = 0)
+            ReturnValue = (CDbl(RESTInsert("calls_cstm", nvcFields)) = 0)
 
 
         Catch ex As Exception
@@ -784,9 +772,7 @@ dodoneGoToHere:
             nvcFields.Add("user_id", MyModule.SugarCreatedBy)
 
 
-            Dim ReturnValue2 As String
-            ReturnValue2 = RESTInsert("calls_users", nvcFields)
-            ReturnValue = (CDbl(ReturnValue2) = 0)
+            ReturnValue = (CDbl(RESTInsert("calls_users", nvcFields)) = 0)
 
 
         Catch ex As Exception
@@ -812,9 +798,7 @@ dodoneGoToHere:
             nvcFields.Add("required", 1)
 
 
-            Dim ReturnValue2 As String
-            ReturnValue2 = RESTInsert("calls_contacts", nvcFields)
-            ReturnValue = (CDbl(ReturnValue2) = 0)
+            ReturnValue = (CDbl(RESTInsert("calls_contacts", nvcFields)) = 0)
 
 
         Catch ex As Exception
@@ -857,7 +841,6 @@ dodoneGoToHere:
             Try
 
 
-                Dim sOrigNumber = sNumber
                 ' The number is normalised before the lookup. Spaces, dashes and brackets are
                 ' removed, and anything from the first comma on is dropped, so "(01) 234-5678,9"
                 ' becomes "012345678". SetDialAsNumber normalises the same way, and both must stay
@@ -963,10 +946,7 @@ dodoneGoToHere:
                     nvcFields.Add("date_modified", Format(Date.UtcNow(), "yyyy-MM-dd HH:mm:ss"))
                     nvcFields.Add("modified_user_id", gsUserID)
 
-                    Dim sresults2 As String
-                    sresults2 = RESTInsert("gr_dial_as", nvcFields)
-
-                    If CDbl(sresults2) = 0 Then
+                    If CDbl(RESTInsert("gr_dial_as", nvcFields)) = 0 Then
                         ReturnValue = True
                     End If
 

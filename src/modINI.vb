@@ -5,8 +5,7 @@ Module modINI
     Public gsSecurityFile As String = My.Application.Info.DirectoryPath & "\" & "def.sec"
 
     Public Sub writeIni(ByVal Section As String, ByVal ParamName As String, ByVal ParamVal As String)
-        Dim Ret As Integer
-        Ret = WritePrivateProfileString(Section, ParamName, ParamVal, gsIniFilePath)
+        WritePrivateProfileString(Section, ParamName, ParamVal, gsIniFilePath)
     End Sub
 
     Public Function ReadIni(ByVal Section As String, ByVal ParamName As String, ByVal ParamDefault As String) As String
@@ -19,8 +18,7 @@ Module modINI
     End Function
 
     Public Sub WriteToMyINI(ByVal Section As String, ByVal ParamName As String, ByVal ParamVal As String)
-        Dim Ret As Integer
-        Ret = WritePrivateProfileString(Section, ParamName, ParamVal, gsSecurityFile)
+        WritePrivateProfileString(Section, ParamName, ParamVal, gsSecurityFile)
     End Sub
 
     Public Function ReadFromMyINI(ByVal Section As String, ByVal ParamName As String, ByVal ParamDefault As String) As String

@@ -44,7 +44,6 @@ Module modREST
             If dt.Rows.Count > 0 Then
                 Dim sRows As String = ""
                 For i = 0 To dt.Rows.Count - 1
-                    sRows = sRows
                     For ii = 0 To dt.Columns.Count - 1
                         sRows = sRows & dt.Rows(i)(ii).ToString & "^%^%"
                     Next
@@ -77,8 +76,7 @@ Module modREST
     Public Sub RESTBigGet_in(ByVal oBigGet As Object)
         Dim sResult As String = ""
         Try
-            Dim mSuffix = "bigget.php"
-            Dim fullurl As String = gsWebServicePath & mSuffix
+            Dim fullurl As String = gsWebServicePath & "bigget.php"
             Using client = New Net.WebClient()
                 Net.ServicePointManager.Expect100Continue = True
                 Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
@@ -153,8 +151,7 @@ Module modREST
         RESTInsert = ""
         Dim sField As String = ""
         Try
-            Dim mSuffix = "insert.php"
-            Dim fullurl As String = gsWebServicePath & mSuffix
+            Dim fullurl As String = gsWebServicePath & "insert.php"
             Using client = New Net.WebClient()
                 Net.ServicePointManager.Expect100Continue = True
                 Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
@@ -193,8 +190,7 @@ Module modREST
     Public Function RESTUpdate(ByVal sTableName As String, ByVal ID As String, ByVal NamesAndValues As Specialized.NameValueCollection, Optional ByVal IdFieldName As String = "ID") As String
         RESTUpdate = ""
         Try
-            Dim mSuffix = "update.php"
-            Dim fullurl As String = gsWebServicePath & mSuffix
+            Dim fullurl As String = gsWebServicePath & "update.php"
             Using client = New Net.WebClient()
                 Net.ServicePointManager.Expect100Continue = True
                 Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
@@ -226,8 +222,7 @@ Module modREST
     Public Function RESTUpdateFromStatement(ByVal UpdateStatement As String) As String
         RESTUpdateFromStatement = ""
         Try
-            Dim mSuffix = "update.php"
-            Dim fullurl As String = gsWebServicePath & mSuffix
+            Dim fullurl As String = gsWebServicePath & "update.php"
             Using client = New Net.WebClient()
                 Net.ServicePointManager.Expect100Continue = True
                 Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
@@ -246,8 +241,7 @@ Module modREST
     Public Function RESTUpdateFromQuery(ByVal sQuery As String) As String
         RESTUpdateFromQuery = ""
         Try
-            Dim mSuffix = "update.php"
-            Dim fullurl As String = gsWebServicePath & mSuffix
+            Dim fullurl As String = gsWebServicePath & "update.php"
             Using client = New Net.WebClient()
                 Net.ServicePointManager.Expect100Continue = True
                 Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
@@ -278,7 +272,6 @@ Module modREST
                             TextToDataTable.Columns.Add(ColumnArray(ii))
                         Next ii
                     Else 'Create row
-                        Dim dr As DataRow = TextToDataTable.NewRow
                         TextToDataTable.Rows.Add(ColumnArray)
                     End If
                 Next i
@@ -353,13 +346,12 @@ Module modREST
 
         Try
             If sURL = "" Then sURL = "http://crm.example/rest/info.php?uid=1"
-            Dim fullurl As String = sURL
             Using client = New Net.WebClient()
                 Net.ServicePointManager.Expect100Continue = True
                 Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
                 Net.ServicePointManager.ServerCertificateValidationCallback = New Net.Security.RemoteCertificateValidationCallback(AddressOf ValidateRemoteCertificate)
 
-                Dim sReturnText As String = client.DownloadString(fullurl)
+                Dim sReturnText As String = client.DownloadString(sURL)
                 RESTGetToDataTable = ConvertJSONToDataTable(sReturnText)
             End Using
         Catch ex As Exception
@@ -396,7 +388,6 @@ Module modREST
                 Try
                     Dim keyValueIndex As Integer = keyValue.IndexOf(":")
                     Dim key As String = keyValue.Substring(0, keyValueIndex - 1)
-                    Dim value As String = keyValue.Substring(keyValueIndex + 1)
 
                     'Create Colums for the data table column list 
                     If Not columnsNameList.Contains(key) Then

@@ -38,9 +38,7 @@ Module modSugar
             sb.Append(myByte.ToString("x2").ToLower)
         Next
 
-        Dim myResult As String = sb.ToString()
-
-        Return myResult
+        Return sb.ToString()
     End Function
 
     ''' <summary>
