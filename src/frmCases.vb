@@ -71,7 +71,7 @@ Public Class frmCases
         Try
             ' This must be created before Items.Clear below, because it is built from the list's
             ' current contents; ReSetSelectedRows runs after the reload.
-            Dim REM_oRemember As RememberSelectListItem = New RememberSelectListItem(Me.ListView1)
+            Dim oRemember As RememberSelectListItem = New RememberSelectListItem(Me.ListView1)
 
             Me.Cursor = Cursors.WaitCursor
 
@@ -183,8 +183,8 @@ Public Class frmCases
             ' comma-grouping culture.
             lblListCount.Text = FormatNumber(oDataTable.Rows.Count, 0, TriState.UseDefault, TriState.UseDefault, TriState.True)
 
-            REM_oRemember.ReSetSelectedRows(Me.ListView1)
-            REM_oRemember = Nothing
+            oRemember.ReSetSelectedRows(Me.ListView1)
+            oRemember = Nothing
 
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "LoadTheList", ex.Message, Erl)

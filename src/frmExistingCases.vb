@@ -111,15 +111,15 @@ Public Class frmExistingCases
                 Me.lblCreationDate.Text = ListView1.SelectedItems.Item(0).SubItems(7).Text
                 Me.lblUser.Text = ListView1.SelectedItems.Item(0).SubItems(4).Text
 
-                Dim lsSQL1 As String = ""
+                Dim lsSQL As String = ""
                 ' The VB string passes the backslashes through, so MySQL turns '\r\n\r\n' into a
                 ' blank line between entries. GROUP_CONCAT output is cut at the server's
                 ' group_concat_max_len.
-                lsSQL1 = lsSQL1 & " SELECT GROUP_CONCAT(`gr_entries`.`date_entered`, ' :  ' , `gr_entries`.`description` SEPARATOR '\r\n\r\n') As TexBody "
-                lsSQL1 = lsSQL1 & " FROM `sugarcrm`.`gr_case_entries_cases_c`   "
-                lsSQL1 = lsSQL1 & " LEFT JOIN `sugarcrm`.`gr_entries` ON (`gr_case_entries_cases_c`.`gr_case_entries_casesgr_entries_idb` = `gr_entries`.`id`) "
-                lsSQL1 = lsSQL1 & " WHERE (`gr_case_entries_cases_c`.`gr_case_entries_casescases_ida` = '" & EscapeSql(ListView1.SelectedItems.Item(0).SubItems(0).Text) & "' AND `gr_entries`.`description` IS NOT NULL) "
-                Me.TextBox1.Text = GetSomething(lsSQL1, "TexBody")
+                lsSQL = lsSQL & " SELECT GROUP_CONCAT(`gr_entries`.`date_entered`, ' :  ' , `gr_entries`.`description` SEPARATOR '\r\n\r\n') As TexBody "
+                lsSQL = lsSQL & " FROM `sugarcrm`.`gr_case_entries_cases_c`   "
+                lsSQL = lsSQL & " LEFT JOIN `sugarcrm`.`gr_entries` ON (`gr_case_entries_cases_c`.`gr_case_entries_casesgr_entries_idb` = `gr_entries`.`id`) "
+                lsSQL = lsSQL & " WHERE (`gr_case_entries_cases_c`.`gr_case_entries_casescases_ida` = '" & EscapeSql(ListView1.SelectedItems.Item(0).SubItems(0).Text) & "' AND `gr_entries`.`description` IS NOT NULL) "
+                Me.TextBox1.Text = GetSomething(lsSQL, "TexBody")
             End If
         Catch ex As Exception
             WriteToErrorLog(msModuleName, "ListView1_DoubleClick", ex.Message, Erl)

@@ -434,7 +434,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub Timer1_Tick_1(sender As Object, e As EventArgs) Handles Timer1.Tick
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Try
             miSecondsToRefresh = miSecondsToRefresh - 1
 
@@ -450,7 +450,7 @@ Public Class frmMain
             End If
 
         Catch ex As Exception
-            WriteToErrorLog(msModuleName, "Timer1_Tick_1", ex.Message, Erl)
+            WriteToErrorLog(msModuleName, "Timer1_Tick", ex.Message, Erl)
         End Try
     End Sub
 

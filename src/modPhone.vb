@@ -127,8 +127,8 @@ Module modPhone
                 sOtherStuff = sNumber.Substring(InStr(sNumber, ",") - 1)
             End If
             Dim sDialAsNumber As String = ""
-            Dim sTempNumber As String = sNumber.Substring(0, 3)
-            Select Case sTempNumber
+            Dim sAreaCode As String = sNumber.Substring(0, 3)
+            Select Case sAreaCode
                 Case "514", "438"
                     sDialAsNumber = sNumber
                 Case Else
@@ -136,7 +136,7 @@ Module modPhone
                     sNumber = sNumber.Substring(0, sNumber.Length - sOtherStuff.Length)
                     sDialAsNumber = GetDialAsNumber(sNumber)
                     If sDialAsNumber = "" Or AskAgain Then
-                        If sTempNumber = "450" Or AskAgain Then
+                        If sAreaCode = "450" Or AskAgain Then
                             Dim sMsg As String = ""
                             sMsg &= "You are calling: " & sName & vbNewLine
                             sMsg &= "The Number is: " & sNumber & vbNewLine

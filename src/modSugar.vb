@@ -56,12 +56,12 @@ Module modSugar
             If iResult = 0 Then
                 ' A thread discards the function's Boolean return value, so the outcome reaches
                 ' this method through iResult and msID instead.
-                Dim oThread100 As New Thread(AddressOf TryToConnectToSugarCRM)
-                oThread100.Start()
+                Dim oConnectThread As New Thread(AddressOf TryToConnectToSugarCRM)
+                oConnectThread.Start()
 
                 ' DoEvents in this loop keeps the form painting and the status label updating
                 ' while the worker thread runs.
-                Do While oThread100.IsAlive
+                Do While oConnectThread.IsAlive
                     My.Application.DoEvents()
                 Loop
             End If
@@ -70,13 +70,13 @@ Module modSugar
                 MyLabel.Text = "Loging on SugarCRM"
                 My.Application.DoEvents()
 
-                Dim oThread101 As New Thread(AddressOf TryToLoginSugarCRM)
-                oThread101.Start()
+                Dim oLoginThread As New Thread(AddressOf TryToLoginSugarCRM)
+                oLoginThread.Start()
 
-                Do While oThread101.IsAlive
+                Do While oLoginThread.IsAlive
                     My.Application.DoEvents()
                 Loop
-                oThread101 = Nothing
+                oLoginThread = Nothing
 
                 sID = msID
 
