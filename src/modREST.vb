@@ -94,7 +94,7 @@ Module modREST
     End Sub
 
 
-    Public Function ValidateRemoteCertificate(ByVal sender As Object, ByVal certificate As Object, ByVal chain As Object, ByVal sslPolicyErrors As Object, Optional ByVal Object1 As Object = Nothing, Optional ByVal Object2 As Object = Nothing, Optional ByVal Object3 As Object = Nothing, Optional ByVal Object4 As Object = Nothing, Optional ByVal Object5 As Object = Nothing, Optional ByVal Object6 As Object = Nothing) As Boolean
+    Public Function ValidateRemoteCertificate(ByVal sender As Object, ByVal certificate As Object, ByVal chain As Object, ByVal sslPolicyErrors As Object) As Boolean
         Return CType(sslPolicyErrors, Net.Security.SslPolicyErrors) = Net.Security.SslPolicyErrors.None
 
     End Function
